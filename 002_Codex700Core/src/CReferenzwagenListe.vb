@@ -1,0 +1,7 @@
+''' <summary>
+''' Reference wagons in class order.
+''' </summary>
+Public Class CReferenzwagenListe
+    Inherits List(Of CWagen)
+
+End Class
