@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports System.Threading
-Imports Codex700Core
-
 ''' <summary>
 ''' Runs a CRechner as the program does: StarteRechnung on a BackgroundWorker that reports
 ''' progress and supports cancellation. Returns the DoWork arguments once the worker completed.

@@ -1,6 +1,3 @@
-Imports Codex700Core
-Imports Xunit
-
 Public Class RechnerTests
 
     Private Shared ReadOnly Spannweiten As Double() = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 15, 20, 25, 30, 35, 40}
