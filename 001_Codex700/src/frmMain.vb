@@ -11,6 +11,9 @@ Partial Class frmMain
         ' holds the data; before, it lists the data layer itself.
         ReferenzwagenlisteBindingSource.DataMember = ""
         ReferenzwagenlisteBindingSource.DataMember = "Referenzwagenliste"
+        cbRefWagenListe.SelectedIndex = 0
+        dgvMaxWerte.AutoGenerateColumns = False
+        ErzeugeAchsfelder()
 
         ' The reference wagons are computed first: every wagon is compared with them.
         RechneReferenzwagen()
@@ -66,6 +69,8 @@ Partial Class frmMain
 
         If e.Error IsNot Nothing Then
             MsgBox(e.Error.Message, MsgBoxStyle.Critical, My.Resources.Strings.strProgrammTitel)
+        ElseIf Not e.Cancelled AndAlso CStr(e.Result) = "Zug" Then
+            ZeigeErgebnis()
         End If
 
     End Sub
@@ -74,6 +79,233 @@ Partial Class frmMain
 
         bwRechner.CancelAsync()
         btnCancelCalc.Enabled = False
+
+    End Sub
+
+    ''' <summary>
+    ''' Makes the axle inputs anew in three columns under their headings: the distances (buffer to
+    ''' first axle, axle to axle, last axle to buffer), and own weight and payload per axle.
+    ''' </summary>
+    Private Sub ErzeugeAchsfelder()
+
+        If _lstDistanzen IsNot Nothing Then
+            For Each tb In _lstDistanzen.Concat(_lstLastEG).Concat(_lstLastNL)
+                gbWagendaten.Controls.Remove(tb)
+                tb.Dispose()
+            Next
+        End If
+
+        Dim n = CInt(tbNumAchsanzahl.Value)
+        _lstDistanzen = ErzeugeFelder(n + 1, Label3.Left, 0)
+        _lstLastEG = ErzeugeFelder(n, Label6.Left, 1)
+        _lstLastNL = ErzeugeFelder(n, Label4.Left, 2)
+        SetzeAchslastfelder()
+
+    End Sub
+
+    Private Function ErzeugeFelder(ByVal anzahl As Integer, ByVal x As Integer, ByVal spalte As Integer) As List(Of TextBox)
+
+        Dim felder As New List(Of TextBox)
+        For i = 0 To anzahl - 1
+            Dim tb As New TextBox With {.Location = New Point(x, Label3.Top + 18 + i * 24), .Size = New Size(70, 20), .TabIndex = 11 + i * 3 + spalte}
+            AddHandler tb.TextChanged, AddressOf WagenGeaendert
+            gbWagendaten.Controls.Add(tb)
+            felder.Add(tb)
+        Next
+        Return felder
+
+    End Function
+
+    ''' <summary>
+    ''' With equal axle loads the loads per axle follow from the totals.
+    ''' </summary>
+    Private Sub SetzeAchslastfelder()
+
+        For Each tb In _lstLastEG.Concat(_lstLastNL)
+            tb.Enabled = Not cbHatGleicheAchslasten.Checked
+        Next
+
+    End Sub
+
+    Private Sub tbNumAchsanzahl_ValueChanged(sender As Object, e As EventArgs) Handles tbNumAchsanzahl.ValueChanged
+
+        ' The first inputs are made at Load, once the layout is applied.
+        If _lstDistanzen Is Nothing Then Return
+        ErzeugeAchsfelder()
+        WagenGeaendert(sender, e)
+
+    End Sub
+
+    Private Sub cbHatGleicheAchslasten_CheckedChanged(sender As Object, e As EventArgs) Handles cbHatGleicheAchslasten.CheckedChanged
+
+        If _lstDistanzen Is Nothing Then Return
+        SetzeAchslastfelder()
+        WagenGeaendert(sender, e)
+
+    End Sub
+
+    Private Sub tbNutzlast_TextChanged(sender As Object, e As EventArgs) Handles tbNutzlast.TextChanged, tbEigengewicht.TextChanged
+
+        If IsNumeric(tbEigengewicht.Text) And IsNumeric(tbNutzlast.Text) Then
+            tbGesamtgewicht.Text = (CDbl(tbEigengewicht.Text) + CDbl(tbNutzlast.Text)).ToString
+        Else
+            tbGesamtgewicht.Text = ""
+        End If
+        WagenGeaendert(sender, e)
+
+    End Sub
+
+    Private Sub WagenGeaendert(sender As Object, e As EventArgs) Handles tbName.TextChanged, tbTypennummer.TextChanged, tbGattungskennzahl.TextChanged, cbIstSymmetrisch.CheckedChanged, cbIstBestehend.CheckedChanged
+
+        ' Filling the inputs from a file changes nothing that is not saved.
+        If _OpenCalled Then Return
+        _Modified = True
+
+    End Sub
+
+    Private Sub btnBerechnen_Click(sender As Object, e As EventArgs) Handles btnBerechnen.Click
+
+        Dim w = LeseWagen()
+        If w Is Nothing Then Return
+
+        Dim d = My.Application.Daten
+        d.Gueterwagen = w
+        d.MeinZug = New CZug With {.Name = w.Name, .MeineStuetzweitenstufen = d.MeineStuetzweitenstufen}
+        d.MeinZug.WagenListe.Add(w)
+        _Wagen = w
+        StarteRechnung(New CRechner(d.MeinZug, d.Referenzwagenliste, d.ReferenzwagenlisteCMod, My.Settings.Schrittweitenbeschraenkung, My.Settings.RatioRunden))
+
+    End Sub
+
+    ''' <summary>
+    ''' The wagon of the inputs, or Nothing once a message has named the first input that is no
+    ''' number.
+    ''' </summary>
+    Private Function LeseWagen() As CGueterwagen
+
+        Dim w As New CGueterwagen With {.Name = tbName.Text, .Typennummer = tbTypennummer.Text, .Gattungskennzahl = tbGattungskennzahl.Text,
+            .IstSymmetrisch = cbIstSymmetrisch.Checked, .HatGleicheAchslasten = cbHatGleicheAchslasten.Checked, .IstBestehender = cbIstBestehend.Checked}
+        Dim n = _lstLastEG.Count
+        Dim abstand(n), eg(n - 1), nl(n - 1) As Double
+
+        For i = 0 To n
+            If Not LeseZahl(_lstDistanzen(i), Label3.Text & " " & (i + 1), abstand(i)) Then Return Nothing
+        Next
+
+        If w.HatGleicheAchslasten Then
+            Dim egSumme, nlSumme As Double
+            If Not LeseZahl(tbEigengewicht, lbANGEigengeweicht.Text, egSumme) OrElse Not LeseZahl(tbNutzlast, Label2.Text, nlSumme) Then Return Nothing
+            For i = 0 To n - 1
+                eg(i) = egSumme / n
+                nl(i) = nlSumme / n
+            Next
+        Else
+            For i = 0 To n - 1
+                If Not LeseZahl(_lstLastEG(i), Label6.Text & " " & (i + 1), eg(i)) OrElse Not LeseZahl(_lstLastNL(i), Label4.Text & " " & (i + 1), nl(i)) Then Return Nothing
+            Next
+        End If
+
+        For i = 0 To n - 1
+            w.Achsen.Add(New CAchse(abstand(i), eg(i), nl(i)))
+        Next
+        w.AbstandEndPuffer = abstand(n)
+        Return w
+
+    End Function
+
+    Private Function LeseZahl(ByVal tb As TextBox, ByVal feld As String, ByRef wert As Double) As Boolean
+
+        If IsNumeric(tb.Text) Then
+            wert = CDbl(tb.Text)
+            Return True
+        End If
+        MsgBox(String.Format(My.Resources.Strings.strKeineZahl, feld), MsgBoxStyle.Exclamation, My.Resources.Strings.strProgrammTitel)
+        tb.Focus()
+        Return False
+
+    End Function
+
+    ''' <summary>
+    ''' The load limits in class order, the table of the chosen class, the charts and the sketch.
+    ''' </summary>
+    Private Sub ZeigeErgebnis()
+
+        Dim felder = {tbLGA, tbLGB1, tbLGB2, tbLGC2, tbLGC3, tbLGC4, tbLGD2, tbLGD3, tbLGD4, tbLGD4xL, tbLGE4, tbLGE5}
+        For kl = 0 To 11
+            felder(kl).Text = _Wagen.Lastgrenzraster.Lastgrenzen(kl).ToString("0.0")
+        Next
+        FuelleTabelle()
+        ZeichneMaxM()
+        ZeichneMaxQ()
+        ZeichneSkizze()
+
+    End Sub
+
+    Private Function HatErgebnis() As Boolean
+        Return _Wagen IsNot Nothing AndAlso _Wagen.MaxWerteListe IsNot Nothing AndAlso _Wagen.MaxWerteListe.Count > 0
+    End Function
+
+    Private Sub FuelleTabelle()
+
+        If Not HatErgebnis() Then Return
+        Dim kl = Math.Max(0, cbRefWagenListe.SelectedIndex)
+        Dim tabelle As New DataTable("MaxWerte")
+        For Each spalte In {"STW", "maxM", "RatioM", "maxQ", "RatioQ"}
+            tabelle.Columns.Add(spalte, GetType(Double))
+        Next
+        For Each mw In _Wagen.MaxWerteListe
+            ' The ratios are missing while the reference wagons are not computed.
+            tabelle.Rows.Add(mw.Stuetzweite, mw.maxM, If(mw.ratioM Is Nothing, 0, mw.ratioM(kl)), mw.maxQ, If(mw.ratioQ Is Nothing, 0, mw.ratioQ(kl)))
+        Next
+        dgvMaxWerte.DataSource = tabelle
+
+    End Sub
+
+    Private Sub cbRefWagenListe_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbRefWagenListe.SelectedIndexChanged
+        FuelleTabelle()
+    End Sub
+
+    Private Function Werte(ByVal wert As Func(Of CMaxWerte, Double)) As List(Of KeyValuePair(Of Double, Double))
+        Return _Wagen.MaxWerteListe.Select(Function(m) New KeyValuePair(Of Double, Double)(m.Stuetzweite, wert(m))).ToList()
+    End Function
+
+    Private Sub ZeichneMaxM() Handles picMaxM.SizeChanged
+        If HatErgebnis() Then CZeichner.ZeichneStw(Werte(Function(m) m.maxM), STW.HeaderText, MaxM.HeaderText, picMaxM)
+    End Sub
+
+    Private Sub ZeichneMaxQ() Handles picMaxQ.SizeChanged
+        If HatErgebnis() Then CZeichner.ZeichneStw(Werte(Function(m) m.maxQ), STW.HeaderText, MaxQ.HeaderText, picMaxQ)
+    End Sub
+
+    ''' <summary>
+    ''' The wagon from the side: body, buffers, wheels on the rail and the axle distances.
+    ''' </summary>
+    Private Sub ZeichneSkizze() Handles picSkizze.SizeChanged
+
+        If _Wagen Is Nothing OrElse picSkizze.Width < 40 OrElse picSkizze.Height < 40 Then Return
+        Dim bild As New Bitmap(picSkizze.Width, picSkizze.Height)
+        Dim massstab = (bild.Width - 20) / _Wagen.GetLaenge
+        Dim schiene = bild.Height - 16
+        Dim radius = 7
+
+        Using g = Graphics.FromImage(bild), schrift As New Font("Arial", 7)
+            g.Clear(Color.White)
+            g.DrawLine(Pens.Gray, 0, schiene, bild.Width, schiene)
+            Dim kasten As New Rectangle(14, schiene - 2 * radius - 26, CInt(_Wagen.GetLaenge * massstab) - 8, 24)
+            g.DrawRectangle(Pens.Black, kasten)
+            g.FillRectangle(Brushes.Black, 10, kasten.Top + 8, 4, 8)
+            g.FillRectangle(Brushes.Black, kasten.Right, kasten.Top + 8, 4, 8)
+            Dim x = 10.0
+            For Each abstand In _Wagen.Achsen.Select(Function(a) a.Abstand).Concat({_Wagen.AbstandEndPuffer})
+                g.DrawString(abstand.ToString("0.##"), schrift, Brushes.Black, CSng(x + abstand * massstab / 2 - 8), schiene + 2)
+                x += abstand * massstab
+                If x < bild.Width - 11 Then g.DrawEllipse(Pens.Black, CSng(x - radius), schiene - 2 * radius, 2 * radius, 2 * radius)
+            Next
+        End Using
+
+        Dim alt = picSkizze.Image
+        picSkizze.Image = bild
+        If alt IsNot Nothing Then alt.Dispose()
 
     End Sub
 

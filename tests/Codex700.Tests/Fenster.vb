@@ -4,21 +4,42 @@
 ''' </summary>
 Public Module Fenster
 
+    Public Function ProgrammDaten() As CDatenSchicht
+        Return Global.Codex700.My.MyProject.Application.Daten
+    End Function
+
+    ''' <summary>
+    ''' All windows live on one UI thread, as in the program: its message loop runs each test.
+    ''' </summary>
     Public Sub ImUiThread(ByVal test As Action)
+        SyncLock _sperreUi
+            If _ui Is Nothing Then
+                Dim bereit As New ManualResetEventSlim
+                Dim t As New Thread(Sub()
+                                        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                                        _ui = New Control()
+                                        _ui.CreateControl()
+                                        bereit.Set()
+                                        Application.Run()
+                                    End Sub)
+                t.IsBackground = True
+                t.SetApartmentState(ApartmentState.STA)
+                t.Start()
+                bereit.Wait()
+            End If
+        End SyncLock
         Dim fehler As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-                                    test()
-                                Catch ex As Exception
-                                    fehler = ex
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        t.Join()
+        _ui.Invoke(Sub()
+                       Try
+                           test()
+                       Catch ex As Exception
+                           fehler = ex
+                       End Try
+                   End Sub)
         If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
     End Sub
+    Private _ui As Control
+    Private ReadOnly _sperreUi As New Object
 
     Public Sub Warte(ByVal bedingung As Func(Of Boolean), Optional ByVal sekunden As Integer = 300)
         Dim uhr = Stopwatch.StartNew()
@@ -42,5 +63,24 @@ Public Module Fenster
     Public Sub WarteAufRechnung(ByVal f As frmMain)
         Warte(Function() Not f.bwRechner.IsBusy AndAlso f.btnBerechnen.Enabled)
     End Sub
+
+    ''' <summary>
+    ''' Enters the D4 reference wagon's geometry with own weight 20 t and payload 70 t.
+    ''' </summary>
+    Public Sub GibD4WagenEin(ByVal f As frmMain)
+        f.tbName.Text = "Testwagen D4"
+        f.tbTypennummer.Text = "4711"
+        f.tbGattungskennzahl.Text = "665"
+        f.tbEigengewicht.Text = "20"
+        f.tbNutzlast.Text = "70"
+        Dim felder = f.gbWagendaten.Controls.OfType(Of TextBox).Where(Function(t) t.Left = f.Label3.Left And t.Top > f.Label3.Top).OrderBy(Function(t) t.Top).ToList()
+        For i = 0 To 4
+            felder(i).Text = {1.5, 1.8, 4.65, 1.8, 1.5}(i).ToString()
+        Next
+    End Sub
+
+    Public Function Lastgrenzen(ByVal f As frmMain) As Double()
+        Return {f.tbLGA, f.tbLGB1, f.tbLGB2, f.tbLGC2, f.tbLGC3, f.tbLGC4, f.tbLGD2, f.tbLGD3, f.tbLGD4, f.tbLGD4xL, f.tbLGE4, f.tbLGE5}.Select(Function(t) CDbl(t.Text)).ToArray()
+    End Function
 
 End Module

@@ -7,8 +7,44 @@ Public Class HauptfensterTests
                            Assert.Equal(Global.Codex700.My.Resources.Strings.strBerechnungBeendet, f.slbBerechnung.Text)
                            Assert.Equal({"A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "D4xL", "E4", "E5"},
                                         f.cbRefWagenListe.Items.Cast(Of Object).Select(Function(i) f.cbRefWagenListe.GetItemText(i)))
-                           Assert.All(f.CDatenSchichtBindingSource.List.Cast(Of Codex700Core.CDatenSchicht).Single.Referenzwagenliste,
+                           Assert.Same(ProgrammDaten, f.CDatenSchichtBindingSource.DataSource)
+                           Assert.All(ProgrammDaten.Referenzwagenliste,
                                       Sub(w) Assert.NotEmpty(w.MaxWerteListe))
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub P2_Wagen_bekommt_sein_Lastgrenzraster()
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           GibD4WagenEin(f)
+                           Assert.Equal("90", f.tbGesamtgewicht.Text)
+
+                           ' Cancelled at once, the run shows no limits.
+                           f.btnBerechnen.PerformClick()
+                           f.btnCancelCalc.PerformClick()
+                           WarteAufRechnung(f)
+                           Assert.Equal("", f.tbLGA.Text)
+
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           Dim lg = Lastgrenzen(f)
+                           Assert.Equal(70, lg(8))
+                           Assert.True(lg(0) < 70 And lg(1) < 70 And lg(2) < 70)
+                           Assert.Equal(53, f.dgvMaxWerte.Rows.Count)
+                           Assert.NotNull(f.picMaxM.Image)
+                           Assert.NotNull(f.picMaxQ.Image)
+                           Assert.NotNull(f.picSkizze.Image)
+                           Assert.Same(ProgrammDaten.Gueterwagen, ProgrammDaten.MeinZug.WagenListe(0))
+
+                           ' Unsymmetric and existing, the wagon computes too.
+                           f.cbIstSymmetrisch.Checked = False
+                           f.cbIstBestehend.Checked = True
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           Assert.False(ProgrammDaten.Gueterwagen.IstSymmetrisch)
+                           Assert.All(Lastgrenzen(f), Sub(x) Assert.InRange(x, 0, 70))
                        End Using
                    End Sub)
     End Sub

@@ -53,5 +53,11 @@ Namespace My.Resources
                 Return ResourceManager.GetString("strKeinLinkTitel")
             End Get
         End Property
+
+        Friend ReadOnly Property strKeineZahl() As String
+            Get
+                Return ResourceManager.GetString("strKeineZahl")
+            End Get
+        End Property
     End Module
 End Namespace
