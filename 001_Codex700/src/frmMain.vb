@@ -3,6 +3,7 @@ Partial Class frmMain
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Icon = My.Resources.UIC
+        _DefaultTitle = My.Resources.Strings.strProgrammTitel
         ' The two charts share the height of their panel.
         TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Percent, 50))
         TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Percent, 50))
@@ -14,6 +15,9 @@ Partial Class frmMain
         cbRefWagenListe.SelectedIndex = 0
         dgvMaxWerte.AutoGenerateColumns = False
         ErzeugeAchsfelder()
+
+        _Modified = False
+        ZeigeTitel()
 
         ' The reference wagons are computed first: every wagon is compared with them.
         RechneReferenzwagen()
@@ -160,6 +164,7 @@ Partial Class frmMain
         ' Filling the inputs from a file changes nothing that is not saved.
         If _OpenCalled Then Return
         _Modified = True
+        ZeigeTitel()
 
     End Sub
 
@@ -307,6 +312,158 @@ Partial Class frmMain
         picSkizze.Image = bild
         If alt IsNot Nothing Then alt.Dispose()
 
+    End Sub
+
+    Private Sub ZeigeTitel()
+
+        Me.Text = _DefaultTitle & If(_Filename Is Nothing, "", " - " & IO.Path.GetFileName(_Filename)) & If(_Modified, " *", "")
+
+    End Sub
+
+    ''' <summary>
+    ''' Before unsaved changes are lost: saves them, drops them, or (False) keeps them.
+    ''' </summary>
+    Private Function FrageSpeichern() As Boolean
+
+        If Not _Modified Then Return True
+        Select Case MsgBox(My.Resources.Strings.strAenderungenSpeichern, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, _DefaultTitle)
+            Case MsgBoxResult.Yes
+                Return Speichere()
+            Case MsgBoxResult.No
+                Return True
+            Case Else
+                Return False
+        End Select
+
+    End Function
+
+    Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem.Click, NewToolStripButton.Click
+
+        If Not FrageSpeichern() Then Return
+        FuelleEingaben(New XElement("Wagen", New XAttribute("Achsanzahl", 4), New XAttribute("IstSymmetrisch", True), New XAttribute("HatGleicheAchslasten", True)))
+        _Wagen = Nothing
+        For Each tb In {tbLGA, tbLGB1, tbLGB2, tbLGC2, tbLGC3, tbLGC4, tbLGD2, tbLGD3, tbLGD4, tbLGD4xL, tbLGE4, tbLGE5}
+            tb.Text = ""
+        Next
+        dgvMaxWerte.DataSource = Nothing
+        For Each pic In {picMaxM, picMaxQ, picSkizze}
+            pic.Image = Nothing
+        Next
+        _Filename = Nothing
+        ZeigeTitel()
+
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click, OpenToolStripButton.Click
+
+        If Not FrageSpeichern() Then Return
+        Using dlg As New OpenFileDialog With {.Filter = My.Resources.Strings.strDateifilter}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then OeffneDatei(dlg.FileName)
+        End Using
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills every input from a wagon file; a file that is not one leaves the inputs with a message.
+    ''' </summary>
+    Friend Sub OeffneDatei(ByVal datei As String)
+
+        Dim wagen As XElement
+        Try
+            wagen = XDocument.Load(datei).Root
+            Dim n = CInt(wagen.Attribute("Achsanzahl"))
+            If wagen.Name <> "Wagen" OrElse n < tbNumAchsanzahl.Minimum OrElse n > tbNumAchsanzahl.Maximum OrElse
+                wagen.Elements("Abstand").Count <> n + 1 OrElse wagen.Elements("Achse").Count <> n Then Throw New FormatException()
+        Catch ex As Exception When TypeOf ex Is Xml.XmlException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is ArgumentNullException OrElse TypeOf ex Is IO.IOException
+            MsgBox(String.Format(My.Resources.Strings.strKeineWagendatei, datei), MsgBoxStyle.Exclamation, _DefaultTitle)
+            Return
+        End Try
+
+        FuelleEingaben(wagen)
+        _Filename = datei
+        ZeigeTitel()
+
+    End Sub
+
+    Private Sub FuelleEingaben(ByVal wagen As XElement)
+
+        _OpenCalled = True
+        tbName.Text = CStr(wagen.Attribute("Name"))
+        tbTypennummer.Text = CStr(wagen.Attribute("Typennummer"))
+        tbGattungskennzahl.Text = CStr(wagen.Attribute("Gattungskennzahl"))
+        tbEigengewicht.Text = CStr(wagen.Attribute("Eigengewicht"))
+        tbNutzlast.Text = CStr(wagen.Attribute("Nutzlast"))
+        cbIstSymmetrisch.Checked = CStr(wagen.Attribute("IstSymmetrisch")) = "true"
+        cbHatGleicheAchslasten.Checked = CStr(wagen.Attribute("HatGleicheAchslasten")) = "true"
+        cbIstBestehend.Checked = CStr(wagen.Attribute("IstBestehender")) = "true"
+        tbNumAchsanzahl.Value = CInt(wagen.Attribute("Achsanzahl"))
+        ErzeugeAchsfelder()
+        For Each paar In _lstDistanzen.Zip(wagen.Elements("Abstand"), Function(tb, x) New With {tb, x})
+            paar.tb.Text = paar.x.Value
+        Next
+        For Each paar In _lstLastEG.Zip(_lstLastNL, Function(eg, nl) New With {eg, nl}).Zip(wagen.Elements("Achse"), Function(tb, x) New With {tb, x})
+            paar.tb.eg.Text = CStr(paar.x.Attribute("Eigengewicht"))
+            paar.tb.nl.Text = CStr(paar.x.Attribute("Nutzlast"))
+        Next
+        _OpenCalled = False
+        _Modified = False
+
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
+        Speichere()
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
+        SpeichereUnter()
+    End Sub
+
+    ''' <summary>
+    ''' Saves to the open file, or asks for a name first; False when nothing was saved.
+    ''' </summary>
+    Private Function Speichere() As Boolean
+
+        If _Filename Is Nothing Then Return SpeichereUnter()
+        SpeichereDatei(_Filename)
+        Return True
+
+    End Function
+
+    Private Function SpeichereUnter() As Boolean
+
+        Using dlg As New SaveFileDialog With {.Filter = My.Resources.Strings.strDateifilter, .FileName = tbName.Text}
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return False
+            SpeichereDatei(dlg.FileName)
+        End Using
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' Writes the wagon's inputs as they stand in the window to an XML file.
+    ''' </summary>
+    Friend Sub SpeichereDatei(ByVal datei As String)
+
+        Dim wagen As New XElement("Wagen",
+            New XAttribute("Name", tbName.Text), New XAttribute("Typennummer", tbTypennummer.Text), New XAttribute("Gattungskennzahl", tbGattungskennzahl.Text),
+            New XAttribute("Achsanzahl", CInt(tbNumAchsanzahl.Value)), New XAttribute("Eigengewicht", tbEigengewicht.Text), New XAttribute("Nutzlast", tbNutzlast.Text),
+            New XAttribute("IstSymmetrisch", cbIstSymmetrisch.Checked), New XAttribute("HatGleicheAchslasten", cbHatGleicheAchslasten.Checked),
+            New XAttribute("IstBestehender", cbIstBestehend.Checked),
+            _lstDistanzen.Select(Function(tb) New XElement("Abstand", tb.Text)),
+            _lstLastEG.Zip(_lstLastNL, Function(eg, nl) New XElement("Achse", New XAttribute("Eigengewicht", eg.Text), New XAttribute("Nutzlast", nl.Text))))
+        wagen.Save(datei)
+        _Filename = datei
+        _Modified = False
+        ZeigeTitel()
+
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not FrageSpeichern() Then e.Cancel = True
     End Sub
 
 End Class

@@ -49,4 +49,35 @@ Public Class HauptfensterTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub P3_Gespeicherter_Wagen_kommt_nach_dem_Neustart_gleich_zurueck()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "P3_Testwagen.c7w")
+        ImUiThread(Sub()
+                       Dim vorher As Double()
+                       Using f = Hauptfenster()
+                           GibD4WagenEin(f)
+                           f.cbIstBestehend.Checked = True
+                           Assert.EndsWith(" *", f.Text)
+                           f.SpeichereDatei(datei)
+                           Assert.Equal(Global.Codex700.My.Resources.Strings.strProgrammTitel & " - P3_Testwagen.c7w", f.Text)
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           vorher = Lastgrenzen(f)
+                           f.NewToolStripMenuItem.PerformClick()
+                           Assert.Equal("", f.tbName.Text)
+                           Assert.Equal("", f.tbLGD4.Text)
+                       End Using
+                       Using f = Hauptfenster()
+                           f.OeffneDatei(datei)
+                           Assert.Equal("Testwagen D4", f.tbName.Text)
+                           Assert.Equal("4711", f.tbTypennummer.Text)
+                           Assert.True(f.cbIstBestehend.Checked)
+                           Assert.False(f.Text.EndsWith("*"))
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           Assert.Equal(vorher, Lastgrenzen(f))
+                       End Using
+                   End Sub)
+    End Sub
+
 End Class

@@ -59,5 +59,23 @@ Namespace My.Resources
                 Return ResourceManager.GetString("strKeineZahl")
             End Get
         End Property
+
+        Friend ReadOnly Property strAenderungenSpeichern() As String
+            Get
+                Return ResourceManager.GetString("strAenderungenSpeichern")
+            End Get
+        End Property
+
+        Friend ReadOnly Property strKeineWagendatei() As String
+            Get
+                Return ResourceManager.GetString("strKeineWagendatei")
+            End Get
+        End Property
+
+        Friend ReadOnly Property strDateifilter() As String
+            Get
+                Return ResourceManager.GetString("strDateifilter")
+            End Get
+        End Property
     End Module
 End Namespace
