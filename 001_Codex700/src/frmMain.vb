@@ -466,4 +466,30 @@ Partial Class frmMain
         If Not FrageSpeichern() Then e.Cancel = True
     End Sub
 
+    ''' <summary>
+    ''' The report prints the computed wagon; before there is one, a message says so.
+    ''' </summary>
+    Friend Function BereiteDruckVor() As Boolean
+
+        pdocUICBasic.Wagen = TryCast(_Wagen, CGueterwagen)
+        If pdocUICBasic.Wagen Is Nothing Then
+            MsgBox(My.Resources.Strings.strKeinWagen, MsgBoxStyle.Information, _DefaultTitle)
+            Return False
+        End If
+        pdocUICBasic.DocumentName = _Wagen.Name
+        ' Mono's preview keeps a controller that an earlier print or preview left in place, and
+        ' would print to the printer or to the last preview; each run starts from the plain one.
+        pdocUICBasic.PrintController = New System.Drawing.Printing.StandardPrintController()
+        Return True
+
+    End Function
+
+    Private Sub PrintPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintPreviewToolStripMenuItem.Click, PrintPreviewToolStripButton.Click
+        If BereiteDruckVor() Then PrintPreviewDialogBasic.ShowDialog(Me)
+    End Sub
+
+    Private Sub PrintToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintToolStripMenuItem.Click, PrintToolStripButton.Click
+        If BereiteDruckVor() AndAlso PrintDialogBasic.ShowDialog(Me) = DialogResult.OK Then pdocUICBasic.Print()
+    End Sub
+
 End Class

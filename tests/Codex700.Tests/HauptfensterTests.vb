@@ -80,4 +80,32 @@ Public Class HauptfensterTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub P4_Bericht_des_gerechneten_Wagens_hat_eine_Seite()
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           GibD4WagenEin(f)
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           Assert.True(f.BereiteDruckVor())
+                           Assert.Same(ProgrammDaten.Gueterwagen, f.pdocUICBasic.Wagen)
+                           ' As the preview does: the page is drawn into images.
+                           Dim vorschau As New System.Drawing.Printing.PreviewPrintController
+                           f.pdocUICBasic.PrintController = vorschau
+                           f.pdocUICBasic.Print()
+                           Dim seiten = vorschau.GetPreviewPageInfo()
+                           Assert.Single(seiten)
+                           ' Ink in the result block, below the header and the inputs.
+                           Dim bild = CType(seiten(0).Image, System.Drawing.Bitmap)
+                           Dim dunkel = 0
+                           For y = bild.Height \ 2 - bild.Height \ 8 To bild.Height \ 2 Step 2
+                               For x = 0 To bild.Width - 1 Step 2
+                                   If bild.GetPixel(x, y).GetBrightness() < 0.5 Then dunkel += 1
+                               Next
+                           Next
+                           Assert.True(dunkel > 100, dunkel.ToString())
+                       End Using
+                   End Sub)
+    End Sub
+
 End Class

@@ -77,5 +77,11 @@ Namespace My.Resources
                 Return ResourceManager.GetString("strDateifilter")
             End Get
         End Property
+
+        Friend ReadOnly Property strKeinWagen() As String
+            Get
+                Return ResourceManager.GetString("strKeinWagen")
+            End Get
+        End Property
     End Module
 End Namespace
