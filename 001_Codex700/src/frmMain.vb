@@ -492,4 +492,12 @@ Partial Class frmMain
         If BereiteDruckVor() AndAlso PrintDialogBasic.ShowDialog(Me) = DialogResult.OK Then pdocUICBasic.Print()
     End Sub
 
+    ''' <summary>
+    ''' The span analysis for the current wagon and train, which this window keeps current.
+    ''' </summary>
+    Private Sub AnalyseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnalyseToolStripMenuItem.Click
+        Dim analyse As New frmStuetzweitenform
+        analyse.Show(Me)
+    End Sub
+
 End Class

@@ -86,7 +86,7 @@ Partial Class frmStuetzweitenform
         'cbRefWagenListe
         '
         Me.cbRefWagenListe.FormattingEnabled = True
-        Me.cbRefWagenListe.Items.AddRange(New Object() {"Aktueller Güterwagen", "Aktueller Zug", "A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "E4", "E5"})
+        Me.cbRefWagenListe.Items.AddRange(New Object() {"Aktueller Güterwagen", "Aktueller Zug", "A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "D4xL", "E4", "E5"})
         Me.cbRefWagenListe.Location = New System.Drawing.Point(195, 15)
         Me.cbRefWagenListe.MaxDropDownItems = 12
         Me.cbRefWagenListe.Name = "cbRefWagenListe"

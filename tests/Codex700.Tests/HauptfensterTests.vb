@@ -108,4 +108,54 @@ Public Class HauptfensterTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub P5_Analyse_rechnet_Stuetzweite_und_Bereich()
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           GibD4WagenEin(f)
+                           f.btnBerechnen.PerformClick()
+                           WarteAufRechnung(f)
+                           f.AnalyseToolStripMenuItem.PerformClick()
+                           Dim a = f.OwnedForms.OfType(Of frmStuetzweitenform).Single()
+                           Dim rechne = Sub(knopf As Button)
+                                            knopf.PerformClick()
+                                            Warte(Function() a.btnBerechnen.Enabled)
+                                        End Sub
+
+                           a.tbStuetzweite.Text = "zwanzig"
+                           rechne(a.btnBerechnen)
+                           Assert.Equal("", a.tbInfo.Text)
+
+                           ' E4 follows D4xL in the list, as in the reference list.
+                           a.tbStuetzweite.Text = "20"
+                           a.cbRefWagenListe.SelectedIndex = a.cbRefWagenListe.Items.IndexOf("E4")
+                           rechne(a.btnBerechnen)
+                           Dim e4 = ProgrammDaten.Referenzwagenliste(10).MaxWerteListe.Single(Function(m) m.Stuetzweite = 20)
+                           Dim werte = a.tbInfo.Text.Split(" "c)
+                           Assert.Equal(e4.maxM_EG, CDbl(werte(3)), 6)
+                           Assert.Equal(e4.maxQ_EG, CDbl(werte(7)), 6)
+                           Assert.NotNull(a.picboxDiagrammM.Image)
+
+                           a.cbRefWagenListe.SelectedIndex = 1
+                           a.tbVon.Text = "-10"
+                           a.tbBis.Text = "30"
+                           a.tbSchritt.Text = "0.5"
+                           Assert.Equal("80", a.TextBox1.Text)
+                           rechne(a.btnBereich)
+                           Assert.Equal(81, a.dgvWerteM.Rows.Count)
+                           Assert.Equal(81, a.dgvWerteQ.Rows.Count)
+                           Assert.NotNull(a.picboxDiagrammQ.Image)
+
+                           ' A cancelled run leaves the results as they were.
+                           Dim vorher = a.tbInfo.Text
+                           a.cbRefWagenListe.SelectedIndex = 0
+                           a.btnBereich.PerformClick()
+                           a.btnCancelCalc.PerformClick()
+                           Warte(Function() a.btnBerechnen.Enabled)
+                           Assert.Equal(vorher, a.tbInfo.Text)
+                           a.Close()
+                       End Using
+                   End Sub)
+    End Sub
+
 End Class
