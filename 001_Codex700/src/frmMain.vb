@@ -14,6 +14,7 @@ Partial Class frmMain
         ReferenzwagenlisteBindingSource.DataMember = "Referenzwagenliste"
         cbRefWagenListe.SelectedIndex = 0
         dgvMaxWerte.AutoGenerateColumns = False
+        DeutschToolStripMenuItem.Checked = True
         ErzeugeAchsfelder()
 
         _Modified = False
@@ -498,6 +499,164 @@ Partial Class frmMain
     Private Sub AnalyseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnalyseToolStripMenuItem.Click
         Dim analyse As New frmStuetzweitenform
         analyse.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' The data of the reference wagon chosen in cbRefWagenListe and its computed values.
+    ''' </summary>
+    Private Sub RefWagenDetailsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RefWagenDetailsToolStripMenuItem.Click
+
+        Dim w = My.Application.Daten.Referenzwagenliste(Math.Max(0, cbRefWagenListe.SelectedIndex))
+        Dim text As New Text.StringBuilder
+        text.AppendLine(w.Name)
+        text.AppendFormat("L = {0:0.###} m", w.GetLaenge).AppendLine().AppendLine()
+        For i = 0 To w.Achsanzahl - 1
+            text.AppendFormat("{0}: {1} {2:0.###}, P = {3:0.###} t", i + 1, Label3.Text, w.Achsen(i).Abstand, w.Achsen(i).Eigengewicht + w.Achsen(i).Nutzlast).AppendLine()
+        Next
+        text.AppendFormat("{0}: {1} {2:0.###}", w.Achsanzahl + 1, Label3.Text, w.AbstandEndPuffer).AppendLine().AppendLine()
+        text.AppendLine(String.Join(vbTab, STW.HeaderText, MaxM.HeaderText, MaxQ.HeaderText))
+        For Each mw In If(w.MaxWerteListe, New List(Of CMaxWerte))
+            text.AppendLine(String.Join(vbTab, mw.Stuetzweite, mw.maxM.ToString("0.###"), mw.maxQ.ToString("0.###")))
+        Next
+
+        Using dlg As New Form With {.Text = RefWagenDetailsToolStripMenuItem.Text.Replace("&", "") & " " & w.Klasse, .Size = New Size(420, 520), .StartPosition = FormStartPosition.CenterParent}
+            dlg.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Fill, .Text = text.ToString})
+            dlg.ShowDialog(Me)
+        End Using
+
+    End Sub
+
+    Private Sub RefWagenRechnenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RefWagenRechnenToolStripMenuItem.Click
+        If Not bwRechner.IsBusy Then RechneReferenzwagen()
+    End Sub
+
+    Private Sub RefWagenSpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RefWagenSpeichernToolStripMenuItem.Click
+
+        Using dlg As New SaveFileDialog With {.Filter = My.Resources.Strings.strTextfilter, .FileName = "Referenzwagen.txt"}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then SpeichereReferenzwerte(dlg.FileName)
+        End Using
+
+    End Sub
+
+    ''' <summary>
+    ''' Per class and span the computed max M and max Q of the reference wagons, tab-separated.
+    ''' </summary>
+    Friend Sub SpeichereReferenzwerte(ByVal datei As String)
+
+        Using schreiber As New IO.StreamWriter(datei)
+            schreiber.WriteLine(String.Join(vbTab, "Klasse", STW.HeaderText, MaxM.HeaderText, MaxQ.HeaderText))
+            For Each w In My.Application.Daten.Referenzwagenliste
+                For Each mw In If(w.MaxWerteListe, New List(Of CMaxWerte))
+                    schreiber.WriteLine(String.Join(vbTab, w.Klasse, mw.Stuetzweite, mw.maxM, mw.maxQ))
+                Next
+            Next
+        End Using
+
+    End Sub
+
+    ''' <summary>
+    ''' The two settings of the calculation, saved when confirmed.
+    ''' </summary>
+    Private Sub OptionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OptionsToolStripMenuItem.Click
+
+        Using dlg As New Form With {.Text = OptionsToolStripMenuItem.Text.Replace("&", "").Replace("...", ""), .ClientSize = New Size(300, 110), .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent, .MinimizeBox = False, .MaximizeBox = False}
+            Dim schritt As New NumericUpDown With {.Location = New Point(220, 12), .Width = 60, .Minimum = 0, .Maximum = 6, .Value = My.Settings.Schrittweitenbeschraenkung}
+            Dim runden As New NumericUpDown With {.Location = New Point(220, 42), .Width = 60, .Minimum = 0, .Maximum = 10, .Value = My.Settings.RatioRunden}
+            Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(130, 76)}
+            Dim abbrechen As New Button With {.Text = My.Resources.Strings.strAbbrechen, .DialogResult = DialogResult.Cancel, .Location = New Point(212, 76)}
+            dlg.Controls.AddRange({New Label With {.Text = "Schrittweitenbeschraenkung", .Location = New Point(10, 15), .AutoSize = True}, schritt,
+                                   New Label With {.Text = "RatioRunden", .Location = New Point(10, 45), .AutoSize = True}, runden, ok, abbrechen})
+            dlg.AcceptButton = ok
+            dlg.CancelButton = abbrechen
+            If dlg.ShowDialog(Me) = DialogResult.OK Then
+                My.Settings.Schrittweitenbeschraenkung = CInt(schritt.Value)
+                My.Settings.RatioRunden = CInt(runden.Value)
+                My.Settings.Save()
+            End If
+        End Using
+
+    End Sub
+
+    Private Sub InfoAnzeigenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoAnzeigenToolStripMenuItem.Click
+
+        InfoAnzeigenToolStripMenuItem.Checked = Not InfoAnzeigenToolStripMenuItem.Checked
+        ToolTipNormal.Active = InfoAnzeigenToolStripMenuItem.Checked
+        ToolTipLaenger.Active = InfoAnzeigenToolStripMenuItem.Checked
+
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        Using info As New frmSplashScreen
+            info.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub DeutschToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeutschToolStripMenuItem.Click
+        WechsleSprache("de", DeutschToolStripMenuItem)
+    End Sub
+
+    Private Sub EnglishToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnglishToolStripMenuItem.Click
+        WechsleSprache("en", EnglishToolStripMenuItem)
+    End Sub
+
+    Private Sub FranciseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FranciseToolStripMenuItem.Click
+        WechsleSprache("fr", FranciseToolStripMenuItem)
+    End Sub
+
+    ''' <summary>
+    ''' Takes the texts, column headers and tooltips of the window from its resources in that
+    ''' language; German is the neutral one.
+    ''' </summary>
+    Private Sub WechsleSprache(ByVal sprache As String, ByVal gewaehlt As ToolStripMenuItem)
+
+        Dim kultur As New Globalization.CultureInfo(sprache)
+        Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Dim elemente As New List(Of Object)
+        SammleElemente(Me, elemente)
+        SammleElemente(cmnuDgvMaxWerte, elemente)
+
+        For Each element In elemente
+            Dim name As String = element.Name
+            If TypeOf element Is DataGridViewColumn Then
+                element.HeaderText = If(resources.GetString(name & ".HeaderText", kultur), element.HeaderText)
+            Else
+                element.Text = If(resources.GetString(name & ".Text", kultur), element.Text)
+            End If
+            Dim tipp = resources.GetString(name & ".ToolTip", kultur)
+            If tipp IsNot Nothing Then
+                CType(If(ToolTipNormal.GetToolTip(element) <> "", ToolTipNormal, ToolTipLaenger), ToolTip).SetToolTip(element, tipp)
+            End If
+        Next
+
+        For Each item In {DeutschToolStripMenuItem, EnglishToolStripMenuItem, FranciseToolStripMenuItem}
+            item.Checked = item Is gewaehlt
+        Next
+        ZeigeTitel()
+
+    End Sub
+
+    Private Sub SammleElemente(ByVal element As Object, ByVal elemente As List(Of Object))
+
+        elemente.Add(element)
+        If TypeOf element Is Control Then
+            For Each kind In CType(element, Control).Controls
+                SammleElemente(kind, elemente)
+            Next
+        End If
+        If TypeOf element Is ToolStrip Then
+            For Each item In CType(element, ToolStrip).Items
+                SammleElemente(item, elemente)
+            Next
+        End If
+        If TypeOf element Is ToolStripDropDownItem Then
+            For Each item In CType(element, ToolStripDropDownItem).DropDownItems
+                SammleElemente(item, elemente)
+            Next
+        End If
+        If TypeOf element Is DataGridView Then
+            elemente.AddRange(CType(element, DataGridView).Columns.Cast(Of Object))
+        End If
+
     End Sub
 
 End Class

@@ -79,6 +79,20 @@ Public Module Fenster
         Next
     End Sub
 
+    ''' <summary>
+    ''' Acts on the next modal dialog once it shows, as a user would; the action closes it.
+    ''' </summary>
+    Public Sub BeimDialog(ByVal aktion As Action(Of Form))
+        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler uhr.Tick, Sub()
+                                 Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                 If dialog Is Nothing Then Return
+                                 uhr.Stop()
+                                 aktion(dialog)
+                             End Sub
+        uhr.Start()
+    End Sub
+
     Public Function Lastgrenzen(ByVal f As frmMain) As Double()
         Return {f.tbLGA, f.tbLGB1, f.tbLGB2, f.tbLGC2, f.tbLGC3, f.tbLGC4, f.tbLGD2, f.tbLGD3, f.tbLGD4, f.tbLGD4xL, f.tbLGE4, f.tbLGE5}.Select(Function(t) CDbl(t.Text)).ToArray()
     End Function

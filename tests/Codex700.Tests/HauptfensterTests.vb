@@ -158,4 +158,112 @@ Public Class HauptfensterTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub P6_Referenzwagen_Details_Neu_rechnen_und_Speichern()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "P6_Referenzwagen.txt")
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           Dim details = New Dictionary(Of String, String)
+                           For Each klasse In {"A", "E5"}
+                               f.cbRefWagenListe.SelectedIndex = f.cbRefWagenListe.FindStringExact(klasse)
+                               BeimDialog(Sub(d)
+                                              details(klasse) = d.Controls.OfType(Of TextBox).Single().Text
+                                              d.Close()
+                                          End Sub)
+                               f.RefWagenDetailsToolStripMenuItem.PerformClick()
+                           Next
+                           Assert.Contains("Referenzwagen A", details("A"))
+                           Assert.Contains("P = 16 t", details("A"))
+                           Assert.Contains("P = 25 t", details("E5"))
+                           Assert.Equal(1 + 53, details("E5").Split(ChrW(10)).Count(Function(z) z.Contains(vbTab)))
+
+                           f.SpeichereReferenzwerte(datei)
+                           Dim klassen = IO.File.ReadAllLines(datei).Skip(1).Select(Function(z) z.Split(ChrW(9))(0)).Distinct()
+                           Assert.Equal({"A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "D4xL", "E4", "E5"}, klassen)
+
+                           Dim liste = ProgrammDaten.Referenzwagenliste(0).MaxWerteListe
+                           f.RefWagenRechnenToolStripMenuItem.PerformClick()
+                           Assert.True(f.bwRechner.IsBusy)
+                           WarteAufRechnung(f)
+                           Assert.Equal(Global.Codex700.My.Resources.Strings.strBerechnungBeendet, f.slbBerechnung.Text)
+                           Assert.Same(liste, ProgrammDaten.Referenzwagenliste(0).MaxWerteListe)
+                           Assert.Equal(53, liste.Count)
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub P7_Optionen_werden_gespeichert()
+        Dim einstellungen = Global.Codex700.My.MySettings.Default
+        Dim alt = {einstellungen.Schrittweitenbeschraenkung, einstellungen.RatioRunden}
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           BeimDialog(Sub(d)
+                                          Dim felder = d.Controls.OfType(Of NumericUpDown).ToList()
+                                          Assert.Equal(alt(0), felder(0).Value)
+                                          felder(0).Value = 2
+                                          felder(1).Value = 3
+                                          CType(d.AcceptButton, Button).PerformClick()
+                                      End Sub)
+                           f.OptionsToolStripMenuItem.PerformClick()
+                       End Using
+                   End Sub)
+        Try
+            einstellungen.Reload()
+            Assert.Equal(2, einstellungen.Schrittweitenbeschraenkung)
+            Assert.Equal(3, einstellungen.RatioRunden)
+        Finally
+            einstellungen.Schrittweitenbeschraenkung = alt(0)
+            einstellungen.RatioRunden = alt(1)
+            einstellungen.Save()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub P8_P9_Info_anzeigen_schaltet_die_Tooltips_und_About_zeigt_Titel_und_Version()
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           Assert.False(f.ToolTipNormal.Active)
+                           f.InfoAnzeigenToolStripMenuItem.PerformClick()
+                           Assert.True(f.InfoAnzeigenToolStripMenuItem.Checked)
+                           Assert.True(f.ToolTipNormal.Active And f.ToolTipLaenger.Active)
+                           Assert.NotEqual("", f.ToolTipNormal.GetToolTip(f.tbNutzlast))
+                           f.InfoAnzeigenToolStripMenuItem.PerformClick()
+                           Assert.False(f.InfoAnzeigenToolStripMenuItem.Checked Or f.ToolTipNormal.Active Or f.ToolTipLaenger.Active)
+
+                           Dim info = ""
+                           BeimDialog(Sub(d)
+                                          Assert.IsType(Of frmSplashScreen)(d)
+                                          info = CType(d, frmSplashScreen).rtbProgrammInfo.Text
+                                          d.Close()
+                                      End Sub)
+                           f.AboutToolStripMenuItem.PerformClick()
+                           Assert.Contains(Global.Codex700.My.Resources.Strings.strProgrammTitel, info)
+                           Assert.Contains(GetType(frmMain).Assembly.GetName().Version.ToString(), info)
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub P10_Sprache_wechselt_die_Texte_des_Fensters()
+        ImUiThread(Sub()
+                       Using f = Hauptfenster()
+                           f.EnglishToolStripMenuItem.PerformClick()
+                           Assert.Equal("&File", f.FileToolStripMenuItem.Text)
+                           Assert.Equal("Payload [t]", f.Label2.Text)
+                           Assert.Equal("Calculate", f.btnBerechnen.Text)
+                           Assert.Equal("Span [m]", f.STW.HeaderText)
+                           Assert.Equal("Payload in tonnes", f.ToolTipNormal.GetToolTip(f.tbNutzlast))
+                           Assert.True(f.EnglishToolStripMenuItem.Checked And Not f.DeutschToolStripMenuItem.Checked)
+                           f.FranciseToolStripMenuItem.PerformClick()
+                           Assert.Equal("&Fichier", f.FileToolStripMenuItem.Text)
+                           f.DeutschToolStripMenuItem.PerformClick()
+                           Assert.Equal("&Datei", f.FileToolStripMenuItem.Text)
+                           Assert.Equal("Nutzlast [t]", f.Label2.Text)
+                           Assert.Equal("A", f.lbLGA.Text)
+                           Assert.True(f.DeutschToolStripMenuItem.Checked And Not f.EnglishToolStripMenuItem.Checked And Not f.FranciseToolStripMenuItem.Checked)
+                       End Using
+                   End Sub)
+    End Sub
+
 End Class

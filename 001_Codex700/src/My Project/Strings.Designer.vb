@@ -83,5 +83,17 @@ Namespace My.Resources
                 Return ResourceManager.GetString("strKeinWagen")
             End Get
         End Property
+
+        Friend ReadOnly Property strTextfilter() As String
+            Get
+                Return ResourceManager.GetString("strTextfilter")
+            End Get
+        End Property
+
+        Friend ReadOnly Property strAbbrechen() As String
+            Get
+                Return ResourceManager.GetString("strAbbrechen")
+            End Get
+        End Property
     End Module
 End Namespace
