@@ -399,12 +399,14 @@ Partial Class frmMain
         cbIstBestehend.Checked = CStr(wagen.Attribute("IstBestehender")) = "true"
         tbNumAchsanzahl.Value = CInt(wagen.Attribute("Achsanzahl"))
         ErzeugeAchsfelder()
-        For Each paar In _lstDistanzen.Zip(wagen.Elements("Abstand"), Function(tb, x) New With {tb, x})
-            paar.tb.Text = paar.x.Value
+        Dim abstaende = wagen.Elements("Abstand").ToList()
+        For i = 0 To abstaende.Count - 1
+            _lstDistanzen(i).Text = abstaende(i).Value
         Next
-        For Each paar In _lstLastEG.Zip(_lstLastNL, Function(eg, nl) New With {eg, nl}).Zip(wagen.Elements("Achse"), Function(tb, x) New With {tb, x})
-            paar.tb.eg.Text = CStr(paar.x.Attribute("Eigengewicht"))
-            paar.tb.nl.Text = CStr(paar.x.Attribute("Nutzlast"))
+        Dim achsen = wagen.Elements("Achse").ToList()
+        For i = 0 To achsen.Count - 1
+            _lstLastEG(i).Text = CStr(achsen(i).Attribute("Eigengewicht"))
+            _lstLastNL(i).Text = CStr(achsen(i).Attribute("Nutzlast"))
         Next
         _OpenCalled = False
         _Modified = False
