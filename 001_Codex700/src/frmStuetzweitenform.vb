@@ -4,7 +4,7 @@ Public Class frmStuetzweitenform
 
     Private Sub bwRechner_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwRechner.DoWork 'als 2. Thread
 
-        slbBerechnung.Text = My.Resources.Strings.strBerechnungGestartet
+        Me.Invoke(Sub() slbBerechnung.Text = My.Resources.Strings.strBerechnungGestartet)
         Dim worker As System.ComponentModel.BackgroundWorker
         worker = CType(sender, System.ComponentModel.BackgroundWorker)
         Dim myRechner As CRechner
@@ -47,7 +47,9 @@ Public Class frmStuetzweitenform
         btnBereich.Enabled = True
         btnCancelCalc.Enabled = False
 
-        If e.Cancelled = False Then
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical, My.Resources.Strings.strProgrammTitel)
+        ElseIf e.Cancelled = False Then
 
             ' Each key is a load offset and each value holds the maximum M and Q for that offset,
             ' as set in e.Result by StarteRechnung.

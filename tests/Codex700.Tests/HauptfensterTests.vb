@@ -122,6 +122,15 @@ Public Class HauptfensterTests
                                             Warte(Function() a.btnBerechnen.Enabled)
                                         End Sub
 
+                           ' As under a debugger: a control set from the worker thread throws. The
+                           ' one message expected is that of the run without a wagon below.
+                           Control.CheckForIllegalCrossThreadCalls = True
+                           Dim meldung = ""
+                           BeimDialog(Sub(d)
+                                          meldung = d.Text
+                                          d.Close()
+                                      End Sub)
+
                            a.tbStuetzweite.Text = "zwanzig"
                            rechne(a.btnBerechnen)
                            Assert.Equal("", a.tbInfo.Text)
@@ -135,6 +144,14 @@ Public Class HauptfensterTests
                            Assert.Equal(e4.maxM_EG, CDbl(werte(3)), 6)
                            Assert.Equal(e4.maxQ_EG, CDbl(werte(7)), 6)
                            Assert.NotNull(a.picboxDiagrammM.Image)
+
+                           ' Right after the start no wagon is computed yet: the run fails and says so.
+                           Dim gerechnet = ProgrammDaten.Gueterwagen
+                           ProgrammDaten.Gueterwagen = Nothing
+                           a.cbRefWagenListe.SelectedIndex = 0
+                           rechne(a.btnBerechnen)
+                           ProgrammDaten.Gueterwagen = gerechnet
+                           Assert.Equal(Global.Codex700.My.Resources.Strings.strProgrammTitel, meldung)
 
                            a.cbRefWagenListe.SelectedIndex = 1
                            a.tbVon.Text = "-10"
@@ -153,6 +170,7 @@ Public Class HauptfensterTests
                            a.btnCancelCalc.PerformClick()
                            Warte(Function() a.btnBerechnen.Enabled)
                            Assert.Equal(vorher, a.tbInfo.Text)
+                           Control.CheckForIllegalCrossThreadCalls = False
                            a.Close()
                        End Using
                    End Sub)
