@@ -144,7 +144,7 @@ Partial Public Class frmMain
     Friend WithEvents lbD4xL As System.Windows.Forms.Label
     Friend WithEvents tbLGD4xL As System.Windows.Forms.TextBox
     Friend WithEvents lbCheckLG As System.Windows.Forms.Label
-    Private WithEvents pictureBox1 As System.Windows.Forms.Label
+    Private WithEvents lbReferenzwagen As System.Windows.Forms.Label
 
     'Deklarationen für Listen
     Dim _lstDistanzen As List(Of TextBox)

@@ -79,7 +79,7 @@ Partial Class frmMain
         Me.tbLGB1 = New System.Windows.Forms.TextBox()
         Me.tbLGA = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.pictureBox1 = New System.Windows.Forms.Label()
+        Me.lbReferenzwagen = New System.Windows.Forms.Label()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.slbBerechnung = New System.Windows.Forms.ToolStripStatusLabel()
         Me.pbarBerechnung = New System.Windows.Forms.ToolStripProgressBar()
@@ -512,7 +512,7 @@ Partial Class frmMain
         Me.gbErgebnis.Controls.Add(Me.tbLGB1)
         Me.gbErgebnis.Controls.Add(Me.tbLGA)
         Me.gbErgebnis.Controls.Add(Me.Label5)
-        Me.gbErgebnis.Controls.Add(Me.pictureBox1)
+        Me.gbErgebnis.Controls.Add(Me.lbReferenzwagen)
         Me.gbErgebnis.Name = "gbErgebnis"
         Me.HelpProvider1.SetShowHelp(Me.gbErgebnis, CType(resources.GetObject("gbErgebnis.ShowHelp"), Boolean))
         Me.gbErgebnis.TabStop = False
@@ -714,11 +714,11 @@ Partial Class frmMain
         Me.Label5.Name = "Label5"
         Me.HelpProvider1.SetShowHelp(Me.Label5, CType(resources.GetObject("Label5.ShowHelp"), Boolean))
         '
-        'pictureBox1
+        'lbReferenzwagen
         '
-        resources.ApplyResources(Me.pictureBox1, "pictureBox1")
-        Me.pictureBox1.Name = "pictureBox1"
-        Me.HelpProvider1.SetShowHelp(Me.pictureBox1, CType(resources.GetObject("pictureBox1.ShowHelp"), Boolean))
+        resources.ApplyResources(Me.lbReferenzwagen, "lbReferenzwagen")
+        Me.lbReferenzwagen.Name = "lbReferenzwagen"
+        Me.HelpProvider1.SetShowHelp(Me.lbReferenzwagen, CType(resources.GetObject("lbReferenzwagen.ShowHelp"), Boolean))
         '
         'StatusStrip1
         '
