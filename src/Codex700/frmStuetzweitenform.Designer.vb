@@ -47,7 +47,7 @@ Partial Class frmStuetzweitenform
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.picboxDiagrammQ = New System.Windows.Forms.PictureBox()
         Me.lbAnzahlSchritte = New System.Windows.Forms.Label()
-        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.tbAnzahlSchritte = New System.Windows.Forms.TextBox()
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
         Me.dgvWerteQ = New System.Windows.Forms.DataGridView()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -303,13 +303,13 @@ Partial Class frmStuetzweitenform
         Me.lbAnzahlSchritte.TabIndex = 55
         Me.lbAnzahlSchritte.Text = "Anzahl"
         '
-        'TextBox1
+        'tbAnzahlSchritte
         '
-        Me.TextBox1.Location = New System.Drawing.Point(399, 43)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.ReadOnly = True
-        Me.TextBox1.Size = New System.Drawing.Size(72, 20)
-        Me.TextBox1.TabIndex = 56
+        Me.tbAnzahlSchritte.Location = New System.Drawing.Point(399, 43)
+        Me.tbAnzahlSchritte.Name = "tbAnzahlSchritte"
+        Me.tbAnzahlSchritte.ReadOnly = True
+        Me.tbAnzahlSchritte.Size = New System.Drawing.Size(72, 20)
+        Me.tbAnzahlSchritte.TabIndex = 56
         '
         'TableLayoutPanel2
         '
@@ -367,7 +367,7 @@ Partial Class frmStuetzweitenform
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(607, 508)
         Me.Controls.Add(Me.TableLayoutPanel2)
-        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.tbAnzahlSchritte)
         Me.Controls.Add(Me.lbAnzahlSchritte)
         Me.Controls.Add(Me.tbSchritt)
         Me.Controls.Add(Me.Label3)
@@ -424,7 +424,7 @@ Partial Class frmStuetzweitenform
     Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
     Friend WithEvents picboxDiagrammQ As PictureBox
     Friend WithEvents lbAnzahlSchritte As Label
-    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents tbAnzahlSchritte As TextBox
     Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
     Friend WithEvents dgvWerteQ As DataGridView
     Friend WithEvents Offset As DataGridViewTextBoxColumn

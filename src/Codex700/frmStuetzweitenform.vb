@@ -220,7 +220,7 @@ Public Class frmStuetzweitenform
             ' The step count rounds up. For example, Von 10, Bis 25 and Schritt 4 give 3.75, shown
             ' as 4. With Schritt 0 the Double division shows infinity or NaN instead of throwing.
             ' Bis below Von gives a negative count. Non-numeric input leaves the previous count.
-            Me.TextBox1.Text = Math.Ceiling((CDbl(tbBis.Text) - CDbl(tbVon.Text)) / CDbl(tbSchritt.Text)).ToString
+            Me.tbAnzahlSchritte.Text = Math.Ceiling((CDbl(tbBis.Text) - CDbl(tbVon.Text)) / CDbl(tbSchritt.Text)).ToString
 
         End If
     End Sub

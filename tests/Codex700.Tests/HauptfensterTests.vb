@@ -157,7 +157,7 @@ Public Class HauptfensterTests
                            a.tbVon.Text = "-10"
                            a.tbBis.Text = "30"
                            a.tbSchritt.Text = "0.5"
-                           Assert.Equal("80", a.TextBox1.Text)
+                           Assert.Equal("80", a.tbAnzahlSchritte.Text)
                            rechne(a.btnBereich)
                            Assert.Equal(81, a.dgvWerteM.Rows.Count)
                            Assert.Equal(81, a.dgvWerteQ.Rows.Count)
