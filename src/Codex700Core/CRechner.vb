@@ -4,9 +4,9 @@ Public Class CRechner
     Private ReadOnly _ratioRunden As Integer
     Private _achsListe As New List(Of CAchse)
     ''' <summary>
-    ''' Used as the number of decimals for Math.Round on positions and span steps.
+    ''' The number of decimals that Math.Round keeps for positions and span steps.
     ''' </summary>
-    Private Const AnzWanderlastSchritte As Integer = 10
+    Private Const Nachkommastellen As Integer = 10
     Private _worker As System.ComponentModel.BackgroundWorker
     Private _e As System.ComponentModel.DoWorkEventArgs
     Private ReadOnly _refWagenListe As CReferenzwagenListe
@@ -370,7 +370,7 @@ Public Class CRechner
                 End If
 
                 ' Schrittweite
-                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, AnzWanderlastSchritte)
+                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, Nachkommastellen)
 
             Loop
 
@@ -436,7 +436,7 @@ Public Class CRechner
                 End If
 
                 ' Schrittweite
-                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, AnzWanderlastSchritte)
+                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, Nachkommastellen)
 
             Loop
         Next
@@ -499,7 +499,7 @@ Public Class CRechner
                 End If
 
                 ' Schrittweite
-                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, AnzWanderlastSchritte)
+                IStuetzweite = Math.Round(IStuetzweite + Staffel.Schrittweite, Nachkommastellen)
 
             Loop
 
@@ -1109,11 +1109,11 @@ Public Class CRechner
             Do
                 For Each w In Z.WagenListe
 
-                    posWagenStart -= Math.Round(w.AbstandEndPuffer, AnzWanderlastSchritte)
+                    posWagenStart -= Math.Round(w.AbstandEndPuffer, Nachkommastellen)
 
                     For index = w.Achsanzahl - 1 To 0 Step -1
 
-                        _achsListe.Add(New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
+                        _achsListe.Add(New CAchse(Math.Round(posWagenStart, Nachkommastellen), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
 
                         posWagenStart -= w.Achsen(index).Abstand
 
@@ -1131,10 +1131,10 @@ Public Class CRechner
 
                     For index = 0 To w.Achsanzahl - 1
                         posWagenStart += w.Achsen(index).Abstand
-                        _achsListe.Insert(0, New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
+                        _achsListe.Insert(0, New CAchse(Math.Round(posWagenStart, Nachkommastellen), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
                     Next
 
-                    posWagenStart += Math.Round(w.AbstandEndPuffer, AnzWanderlastSchritte)
+                    posWagenStart += Math.Round(w.AbstandEndPuffer, Nachkommastellen)
 
                 Next
 
@@ -1151,11 +1151,11 @@ Public Class CRechner
 
             For Each w In Z.WagenListe
 
-                posWagenStart -= Math.Round(w.AbstandEndPuffer, AnzWanderlastSchritte)
+                posWagenStart -= Math.Round(w.AbstandEndPuffer, Nachkommastellen)
 
                 For index = w.Achsanzahl - 1 To 0 Step -1
 
-                    _achsListe.Add(New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
+                    _achsListe.Add(New CAchse(Math.Round(posWagenStart, Nachkommastellen), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
 
                     posWagenStart -= w.Achsen(index).Abstand
 
@@ -1187,14 +1187,14 @@ Public Class CRechner
         ' Achsliste aufbauen
 
         Dim achsliste = New List(Of CAchse)
-        Dim AbstandAchsl = Math.Round(w.AbstandEndPuffer, AnzWanderlastSchritte)
+        Dim AbstandAchsl = Math.Round(w.AbstandEndPuffer, Nachkommastellen)
 
 
         For index = w.Achsanzahl - 1 To 0 Step -1
 
             ' Es wird mit der letzten Achse angefangen
 
-            achsliste.Add(New CAchse(Math.Round(AbstandAchsl, AnzWanderlastSchritte), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
+            achsliste.Add(New CAchse(Math.Round(AbstandAchsl, Nachkommastellen), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
             AbstandAchsl += w.Achsen(index).Abstand
 
         Next
@@ -1211,7 +1211,7 @@ Public Class CRechner
         For index = 0 To w.Achsanzahl - 1
 
             AbstandAchsl += w.Achsen(index).Abstand
-            achslisteUmgekehrt.Add(New CAchse(Math.Round(AbstandAchsl, AnzWanderlastSchritte), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
+            achslisteUmgekehrt.Add(New CAchse(Math.Round(AbstandAchsl, Nachkommastellen), w.Achsen(index).Eigengewicht, w.Achsen(index).Nutzlast))
         Next
 
 
@@ -1256,7 +1256,7 @@ Public Class CRechner
         Do
             For index2 = von.Count - 1 To 0 Step -1
                 Dim v = von(index2)
-                ergebnis(0).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(0).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
 
             tailZug -= AbstandUmgekehrt
@@ -1264,26 +1264,26 @@ Public Class CRechner
 
         For index2 = bis.Count - 1 To 0 Step -1
             Dim v = bis(index2)
-            ergebnis(0).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+            ergebnis(0).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
         Next
 
         tailZug = 0
         Do
 
             For Each v In bis
-                ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
             tailZug += AbstandUmgekehrt
         Loop While tailZug < offset
 
         For Each v In von
-            ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+            ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
         Next
 
         tailZug += AbstandUmgekehrt
 
         For Each v In von
-            ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+            ergebnis(0).Add(New CAchse(Math.Round(v.Abstand + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
         Next
 
         tailZug += AbstandUmgekehrt
@@ -1295,7 +1295,7 @@ Public Class CRechner
 
             For index2 = von.Count - 1 To 0 Step -1
                 Dim v = von(index2)
-                ergebnis(1).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(1).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
             tailZug -= AbstandUmgekehrt
         Loop While tailZug > -offset - 2 * AbstandUmgekehrt
@@ -1305,7 +1305,7 @@ Public Class CRechner
         Do
 
             For Each v In bis
-                ergebnis(1).Add(New CAchse(Math.Round(v.Abstand + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(1).Add(New CAchse(Math.Round(v.Abstand + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
             tailZug += AbstandUmgekehrt
         Loop While tailZug < offset + 2 * AbstandUmgekehrt
@@ -1317,7 +1317,7 @@ Public Class CRechner
 
             For index2 = von.Count - 1 To 0 Step -1
                 Dim v = von(index2)
-                ergebnis(2).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(2).Insert(0, New CAchse(Math.Round(v.Abstand - AbstandUmgekehrt + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
             tailZug -= AbstandUmgekehrt
         Loop While tailZug > -offset - 2 * AbstandUmgekehrt
@@ -1326,7 +1326,7 @@ Public Class CRechner
         Do
 
             For Each v In von
-                ergebnis(2).Add(New CAchse(Math.Round(v.Abstand + tailZug, AnzWanderlastSchritte), v.Eigengewicht, v.Nutzlast))
+                ergebnis(2).Add(New CAchse(Math.Round(v.Abstand + tailZug, Nachkommastellen), v.Eigengewicht, v.Nutzlast))
             Next
             tailZug += AbstandUmgekehrt
         Loop While tailZug < offset + 2 * AbstandUmgekehrt
@@ -1360,11 +1360,11 @@ Public Class CRechner
             For Each ach In w.Achsen
 
                 posWagenStart -= ach.Abstand
-                _achsListe.Add(New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), ach.Eigengewicht, ach.Nutzlast))
+                _achsListe.Add(New CAchse(Math.Round(posWagenStart, Nachkommastellen), ach.Eigengewicht, ach.Nutzlast))
 
             Next
 
-            posWagenStart -= Math.Round(w.AbstandEndPuffer, AnzWanderlastSchritte)
+            posWagenStart -= Math.Round(w.AbstandEndPuffer, Nachkommastellen)
 
 
         Next
@@ -1376,12 +1376,12 @@ Public Class CRechner
 
 
                 posWagenStart -= ach.Abstand
-                _achsListe.Add(New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), ach.Eigengewicht, ach.Nutzlast))
+                _achsListe.Add(New CAchse(Math.Round(posWagenStart, Nachkommastellen), ach.Eigengewicht, ach.Nutzlast))
 
 
             Next
 
-            posWagenStart -= Math.Round(refw.AbstandEndPuffer, AnzWanderlastSchritte)
+            posWagenStart -= Math.Round(refw.AbstandEndPuffer, Nachkommastellen)
 
         Loop While posWagenStart > -AbstandStws - 2 * LaengeZug
         ' Jetzt die Liste nach vorne bauen.
@@ -1392,11 +1392,11 @@ Public Class CRechner
 
 
                 posWagenStart += ach.Abstand
-                _achsListe.Insert(0, New CAchse(Math.Round(posWagenStart, AnzWanderlastSchritte), ach.Eigengewicht, ach.Nutzlast))
+                _achsListe.Insert(0, New CAchse(Math.Round(posWagenStart, Nachkommastellen), ach.Eigengewicht, ach.Nutzlast))
 
             Next
 
-            posWagenStart += Math.Round(refw.AbstandEndPuffer, AnzWanderlastSchritte)
+            posWagenStart += Math.Round(refw.AbstandEndPuffer, Nachkommastellen)
 
         Loop While posWagenStart < AbstandStws + 2 * LaengeZug
 
