@@ -134,7 +134,6 @@ Public Class CRechner
             ' Compares the exact type by name, so a derived class matches neither branch and
             ' nothing is computed for it.
             If GueterW.GetType().FullName = "Codex700Core.CGueterwagen" Then
-                Dim tmpGuet As CGueterwagen
 
                 ' Unsymmetric wagons are run with three axle layouts per span, keeping the largest
                 ' values.
@@ -148,18 +147,15 @@ Public Class CRechner
                     ' Assigns the train's list instance itself, so later changes to one show in
                     ' the other.
                     GueterW.MaxWerteListe = _zug.MaxWerteListe
-                    tmpGuet = CType(_zug.WagenListe(0), CGueterwagen)
-                    RechneLastgrenzraster(tmpGuet)
+                    RechneLastgrenzraster(CType(_zug.WagenListe(0), CGueterwagen))
                 Else
                     RechneZugMitUnsymmetrischenWagen(_zug)
                     GueterW.MaxWerteListe = _zug.MaxWerteListe
-                    tmpGuet = CType(GueterW, CGueterwagen)
-                    RechneLastgrenzraster(tmpGuet)
+                    RechneLastgrenzraster(CType(GueterW, CGueterwagen))
 
                 End If
             ElseIf GueterW.GetType().FullName = "Codex700Core.CFahrzeug" Then
                 Dim fzg = CType(_zug.WagenListe(0), CFahrzeug)
-                Dim arrAlle = fzg.arrMaxWerteListe
 
                 ' Raises the refinement threshold for the rest of this instance's use; nothing
                 ' resets it to 0.9.
