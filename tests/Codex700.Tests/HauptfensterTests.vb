@@ -1,7 +1,7 @@
 Public Class HauptfensterTests
 
     <Fact>
-    Public Sub P1_Start_rechnet_die_Referenzwagen_und_listet_die_Klassen()
+    Public Sub Start_rechnet_die_Referenzwagen_und_listet_die_Klassen()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            Assert.Equal(Global.Codex700.My.Resources.Strings.strBerechnungBeendet, f.slbBerechnung.Text)
@@ -15,7 +15,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P2_Wagen_bekommt_sein_Lastgrenzraster()
+    Public Sub Wagen_bekommt_sein_Lastgrenzraster()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            GibD4WagenEin(f)
@@ -50,8 +50,8 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P3_Gespeicherter_Wagen_kommt_nach_dem_Neustart_gleich_zurueck()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "P3_Testwagen.c7w")
+    Public Sub Gespeicherter_Wagen_kommt_nach_dem_Neustart_gleich_zurueck()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "Testwagen.c7w")
         ImUiThread(Sub()
                        Dim vorher As Double()
                        Using f = Hauptfenster()
@@ -59,7 +59,7 @@ Public Class HauptfensterTests
                            f.cbIstBestehend.Checked = True
                            Assert.EndsWith(" *", f.Text)
                            f.SpeichereDatei(datei)
-                           Assert.Equal(Global.Codex700.My.Resources.Strings.strProgrammTitel & " - P3_Testwagen.c7w", f.Text)
+                           Assert.Equal(Global.Codex700.My.Resources.Strings.strProgrammTitel & " - Testwagen.c7w", f.Text)
                            f.btnBerechnen.PerformClick()
                            WarteAufRechnung(f)
                            vorher = Lastgrenzen(f)
@@ -81,7 +81,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P4_Bericht_des_gerechneten_Wagens_hat_eine_Seite()
+    Public Sub Bericht_des_gerechneten_Wagens_hat_eine_Seite()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            GibD4WagenEin(f)
@@ -109,7 +109,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P5_Analyse_rechnet_Stuetzweite_und_Bereich()
+    Public Sub Analyse_rechnet_Stuetzweite_und_Bereich()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            GibD4WagenEin(f)
@@ -177,8 +177,8 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P6_Referenzwagen_Details_Neu_rechnen_und_Speichern()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "P6_Referenzwagen.txt")
+    Public Sub Referenzwagen_Details_Neu_rechnen_und_Speichern()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "Referenzwagen.txt")
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            Dim details = New Dictionary(Of String, String)
@@ -211,7 +211,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P7_Optionen_werden_gespeichert()
+    Public Sub Optionen_werden_gespeichert()
         Dim einstellungen = Global.Codex700.My.MySettings.Default
         Dim alt = {einstellungen.Schrittweitenbeschraenkung, einstellungen.RatioRunden}
         ImUiThread(Sub()
@@ -238,7 +238,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P8_P9_Info_anzeigen_schaltet_die_Tooltips_und_About_zeigt_Titel_und_Version()
+    Public Sub Info_anzeigen_schaltet_die_Tooltips_und_About_zeigt_Titel_und_Version()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            Assert.False(f.ToolTipNormal.Active)
@@ -263,7 +263,7 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
-    Public Sub P10_Sprache_wechselt_die_Texte_des_Fensters()
+    Public Sub Sprache_wechselt_die_Texte_des_Fensters()
         ImUiThread(Sub()
                        Using f = Hauptfenster()
                            f.EnglishToolStripMenuItem.PerformClick()

@@ -7,7 +7,7 @@ Public Class RechnerTests
     End Function
 
     <Fact>
-    Public Sub L1_Referenzwagen_haben_Werte_fuer_jede_Stuetzweite()
+    Public Sub Referenzwagen_haben_Werte_fuer_jede_Stuetzweite()
         Dim d = Daten
         Assert.Equal("RefWagen", RefErgebnis)
         Assert.Equal({"A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "D4xL", "E4", "E5"}, d.Referenzwagenliste.Select(Function(w) w.Klasse))
@@ -23,7 +23,7 @@ Public Class RechnerTests
     End Sub
 
     <Fact>
-    Public Sub L2_D4_Wagen_behaelt_seine_Nutzlast_nur_bis_zu_seiner_Klasse()
+    Public Sub D4_Wagen_behaelt_seine_Nutzlast_nur_bis_zu_seiner_Klasse()
         Dim w = D4Wagen(Of CGueterwagen)()
         Assert.Equal("Zug", RechneZug(Endloszug(w)).Result)
         Dim lg = w.Lastgrenzraster
@@ -88,7 +88,7 @@ Public Class RechnerTests
     End Sub
 
     <Fact>
-    Public Sub L3_Fahrzeug_senkt_die_Nutzlast_bis_die_Ratio_hoechstens_1_ist()
+    Public Sub Fahrzeug_senkt_die_Nutzlast_bis_die_Ratio_hoechstens_1_ist()
         Dim f = D4Wagen(Of CFahrzeug)()
         Dim z = Endloszug(f)
         RechneZug(z)
@@ -107,7 +107,7 @@ Public Class RechnerTests
     End Sub
 
     <Fact>
-    Public Sub L4_Ganzer_Zug_gibt_die_groesste_Ratio_je_Klasse()
+    Public Sub Ganzer_Zug_gibt_die_groesste_Ratio_je_Klasse()
         Dim z = Endloszug(D4Wagen(Of CGueterwagen)())
         z.WagenListe.Add(D4Wagen(Of CGueterwagen)())
         z.IstEndloszug = False
@@ -120,7 +120,7 @@ Public Class RechnerTests
     End Sub
 
     <Fact>
-    Public Sub L5_L6_Stuetzweite_liefert_Lastabstand_mit_M_und_Q()
+    Public Sub Stuetzweite_liefert_Lastabstand_mit_M_und_Q()
         Dim d4 = Daten.Referenzwagenliste(8)
         Dim bei20 = d4.MaxWerteListe(11)
         Dim einzeln = CType(Rechne(New CRechner(Endloszug(d4), 20, 3, 4)).Result, List(Of KeyValuePair(Of Double, CRechner.MQ)))
@@ -139,7 +139,7 @@ Public Class RechnerTests
     End Sub
 
     <Fact>
-    Public Sub L7_Abbruch_beendet_jede_Rechnung()
+    Public Sub Abbruch_beendet_jede_Rechnung()
         Dim d As New CDatenSchicht With {.MeineStuetzweitenstufen = Stufen()}
         Dim e = Rechne(New CRechner(d.Referenzwagenliste, d.ReferenzwagenlisteCMod, d.MeineStuetzweitenstufen, 3, 4), True)
         Assert.True(e.Cancel)
