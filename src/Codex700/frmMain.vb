@@ -236,7 +236,7 @@ Partial Class frmMain
     ''' </summary>
     Private Sub ZeigeErgebnis()
 
-        Dim felder = {tbLGA, tbLGB1, tbLGB2, tbLGC2, tbLGC3, tbLGC4, tbLGD2, tbLGD3, tbLGD4, tbLGD4xL, tbLGE4, tbLGE5}
+        Dim felder = Lastgrenzfelder()
         For kl = 0 To 11
             felder(kl).Text = _Wagen.Lastgrenzraster.Lastgrenzen(kl).ToString("0.0")
         Next
@@ -246,6 +246,13 @@ Partial Class frmMain
         ZeichneSkizze()
 
     End Sub
+
+    ''' <summary>
+    ''' The load limit boxes in class order.
+    ''' </summary>
+    Friend Function Lastgrenzfelder() As TextBox()
+        Return {tbLGA, tbLGB1, tbLGB2, tbLGC2, tbLGC3, tbLGC4, tbLGD2, tbLGD3, tbLGD4, tbLGD4xL, tbLGE4, tbLGE5}
+    End Function
 
     Private Function HatErgebnis() As Boolean
         Return _Wagen IsNot Nothing AndAlso _Wagen.MaxWerteListe IsNot Nothing AndAlso _Wagen.MaxWerteListe.Count > 0
@@ -343,7 +350,7 @@ Partial Class frmMain
         If Not FrageSpeichern() Then Return
         FuelleEingaben(New XElement("Wagen", New XAttribute("Achsanzahl", 4), New XAttribute("IstSymmetrisch", True), New XAttribute("HatGleicheAchslasten", True)))
         _Wagen = Nothing
-        For Each tb In {tbLGA, tbLGB1, tbLGB2, tbLGC2, tbLGC3, tbLGC4, tbLGD2, tbLGD3, tbLGD4, tbLGD4xL, tbLGE4, tbLGE5}
+        For Each tb In Lastgrenzfelder()
             tb.Text = ""
         Next
         dgvMaxWerte.DataSource = Nothing

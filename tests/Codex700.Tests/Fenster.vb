@@ -94,7 +94,7 @@ Public Module Fenster
     End Sub
 
     Public Function Lastgrenzen(ByVal f As frmMain) As Double()
-        Return {f.tbLGA, f.tbLGB1, f.tbLGB2, f.tbLGC2, f.tbLGC3, f.tbLGC4, f.tbLGD2, f.tbLGD3, f.tbLGD4, f.tbLGD4xL, f.tbLGE4, f.tbLGE5}.Select(Function(t) CDbl(t.Text)).ToArray()
+        Return f.Lastgrenzfelder().Select(Function(t) CDbl(t.Text)).ToArray()
     End Function
 
 End Module
