@@ -17,8 +17,6 @@ Public Class pdocUICBasic
     Public Property FooterFont As Font
     Public Property DefaultReportFont As Font
 
-    Private Shared ReadOnly Klassen As String() = {"A", "B1", "B2", "C2", "C3", "C4", "D2", "D3", "D4", "D4xL", "E4", "E5"}
-
     Protected Overrides Sub OnPrintPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         MyBase.OnPrintPage(e)
@@ -76,7 +74,7 @@ Public Class pdocUICBasic
             Dim zx = x + (kl Mod 6) * zelle
             Dim zy = y + zeile * 1.5F + (kl \ 6) * zeile * 2.5F
             g.DrawRectangle(Pens.Gray, zx, zy, zelle, zeile * 2.2F)
-            g.DrawString(Klassen(kl), DetailFontSmall, Brushes.Black, zx + Mm(1), zy + Mm(0.5F))
+            g.DrawString(My.Application.Daten.Referenzwagenliste(kl).Klasse, DetailFontSmall, Brushes.Black, zx + Mm(1), zy + Mm(0.5F))
             g.DrawString(w.Lastgrenzraster.Lastgrenzen(kl).ToString("0.0"), DetailFont, Brushes.Black, zx + zelle / 3, zy + zeile)
         Next
         y += Mm(ErgebnisHeight)
